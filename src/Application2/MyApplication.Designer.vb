@@ -1,0 +1,9 @@
+Namespace Application2
+    
+    Partial Friend Class MyApplication
+        Inherits Global.Microsoft.VisualBasic.ApplicationServices.ApplicationBase
+        
+        Public Sub New()
+        End Sub
+    End Class
+End Namespace
