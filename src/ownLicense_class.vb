@@ -12,11 +12,11 @@ Public Class LicenseManager
     Private Sub New()
     End Sub
 
-    Public Shared Event InvalidateLicenseEvent As InvalidateLicenseHandler
+    Public Shared InvalidateLicenseEventEvent As InvalidateLicenseHandler
 
     Public Shared Function InvalidateLicense() As String
-        ' VB names an event's hidden delegate field by adding Event, hence
-        ' InvalidateLicenseEventEvent. It is invoked directly because the handler returns a value.
+        ' VB allows no Event whose delegate returns a value, so this hook is a shared delegate
+        ' field under the name an event's hidden field would have, InvalidateLicenseEventEvent.
         ' With several handlers only the last one's result comes back. With none, the result is an
         ' empty string.
         If Not InvalidateLicenseEventEvent Is Nothing Then
@@ -25,7 +25,7 @@ Public Class LicenseManager
         Return ""
     End Function
 
-    Public Shared Event CheckConfirmationCodeEvent As ConfirmationCodeHandler
+    Public Shared CheckConfirmationCodeEventEvent As ConfirmationCodeHandler
 
     Public Shared Function CheckConfirmationCode(ByVal harwareID As String, ByVal confirmationCode As String) As Boolean
         ' With no handler attached, every confirmation code is rejected.
@@ -42,7 +42,7 @@ Public Class LicenseManager
         RaiseEvent LoadLicenseEvent(license)
     End Sub
 
-    Public Shared Event ReactivateLicenseEvent As ReactivateLicenseHandler
+    Public Shared ReactivateLicenseEventEvent As ReactivateLicenseHandler
 
     Public Shared Function ReactivateLicense(ByVal code As String) As Boolean
         ' Returns False when no handler is attached.

@@ -9,6 +9,7 @@ Namespace Messages
         End Sub
 
         Friend Sub New(ByVal msg As String)
+            MyBase.New(msg)
         End Sub
     End Class
 End Namespace

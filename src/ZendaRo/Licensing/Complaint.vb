@@ -25,45 +25,51 @@ Namespace ZendaRo.Licensing
         Private Shared m_OpenCount As Integer = 0
 
         Public Sub New()
+            InitializeComponent()
         End Sub
 
         Public Property MessageBoxCaption() As String Implements IMessageBoxOptions.MessageBoxCaption
             Get
-                Return ""
+                Return messageCaption
             End Get
             Set(ByVal value As String)
+                messageCaption = value
             End Set
         End Property
 
         Public Property MessageBoxText() As String Implements IMessageBoxOptions.MessageBoxText
             Get
-                Return ""
+                Return messageText
             End Get
             Set(ByVal value As String)
+                messageText = value
             End Set
         End Property
 
         Public Property MessageBoxGradientBegin() As Color Implements IMessageBoxOptions.MessageBoxGradientBegin
             Get
-                Return Nothing
+                Return gradientBegin
             End Get
             Set(ByVal value As Color)
+                gradientBegin = value
             End Set
         End Property
 
         Public Property MessageBoxGradientEnd() As Color Implements IMessageBoxOptions.MessageBoxGradientEnd
             Get
-                Return Nothing
+                Return gradientEnd
             End Get
             Set(ByVal value As Color)
+                gradientEnd = value
             End Set
         End Property
 
         Public Shared Property OpenCount() As Integer
             Get
-                Return 0
+                Return m_OpenCount
             End Get
             Set(ByVal value As Integer)
+                m_OpenCount = value
             End Set
         End Property
 
@@ -71,6 +77,35 @@ Namespace ZendaRo.Licensing
         ''' An override with an empty body skips the base class's background painting.
         ''' </summary>
         Protected Overrides Sub OnPaintBackground(ByVal pevent As PaintEventArgs)
+        End Sub
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Using brush As New Drawing2D.LinearGradientBrush(ClientRectangle, gradientBegin, gradientEnd, Drawing2D.LinearGradientMode.Vertical)
+                e.Graphics.FillRectangle(brush, ClientRectangle)
+            End Using
+            MyBase.OnPaint(e)
+        End Sub
+
+        Private Sub Complaint_Load(ByVal sender As Object, ByVal e As EventArgs)
+            Text = messageCaption
+            Label1.Text = messageCaption
+            TextBox1.Text = messageText & InstructionsText
+            m_OpenCount += 1
+        End Sub
+
+        Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs)
+            Using form As New Forms.InstallLicenseForm()
+                form.ShowDialog(Me)
+            End Using
+        End Sub
+
+        Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs)
+            If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then
+                LicenseManager.LoadLicense(OpenFileDialog1.FileName)
+                If LicenseManager.Licensed Then
+                    DialogResult = DialogResult.OK
+                End If
+            End If
         End Sub
     End Class
 End Namespace
