@@ -37,13 +37,13 @@ Namespace ZendaRo.Licensing
         Private Sub InitializeComponent()
             components = New System.ComponentModel.Container()
             Panel1 = New Panel With {.Name = "Panel1", .Location = New Point(0, 0), .Size = New Size(520, 64), .BackColor = Color.Transparent}
-            PictureBox1 = New PictureBox With {.Name = "PictureBox1", .Location = New Point(8, 8), .Size = New Size(48, 48), .SizeMode = PictureBoxSizeMode.Zoom, .Image = Properties.Resources.GetLogoImage}
+            PictureBox1 = New PictureBox With {.Name = "PictureBox1", .Location = New Point(8, 8), .Size = New Size(48, 48), .SizeMode = PictureBoxSizeMode.Zoom, .Image = Properties.Resources.UserComplaint}
             Label1 = New Label With {.Name = "Label1", .Location = New Point(64, 20), .Size = New Size(440, 24), .Font = New Font(Font.FontFamily, 12, FontStyle.Bold)}
             Panel1.Controls.AddRange(New Control() {PictureBox1, Label1})
             TextBox1 = New TextBox With {.Name = "TextBox1", .Location = New Point(12, 72), .Size = New Size(496, 184), .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical}
-            Panel2 = New Panel With {.Name = "Panel2", .Location = New Point(12, 268), .Size = New Size(496, 40), .BackgroundImage = Properties.Resources.GetBannerImage, .BackgroundImageLayout = ImageLayout.Stretch}
-            Panel3 = New Panel With {.Name = "Panel3", .Location = New Point(0, 0), .Size = New Size(8, 40), .BackgroundImage = Properties.Resources.GetIconImage}
-            Panel4 = New Panel With {.Name = "Panel4", .Location = New Point(488, 0), .Size = New Size(8, 40), .BackgroundImage = Properties.Resources.GetBrowseImage}
+            Panel2 = New Panel With {.Name = "Panel2", .Location = New Point(12, 268), .Size = New Size(496, 40), .BackgroundImage = Properties.Resources.UserComplaintButtonMiddle, .BackgroundImageLayout = ImageLayout.Stretch}
+            Panel3 = New Panel With {.Name = "Panel3", .Location = New Point(0, 0), .Size = New Size(8, 40), .BackgroundImage = Properties.Resources.UserComplaintButtonLeft}
+            Panel4 = New Panel With {.Name = "Panel4", .Location = New Point(488, 0), .Size = New Size(8, 40), .BackgroundImage = Properties.Resources.UserComplaintButtonRight}
             Button1 = New Button With {.Name = "Button1", .Text = "Purchase License", .DialogResult = DialogResult.Yes}
             Button2 = New Button With {.Name = "Button2", .Text = "Generate Key File"}
             Button3 = New Button With {.Name = "Button3", .Text = "Install License"}
@@ -57,7 +57,7 @@ Namespace ZendaRo.Licensing
             Dim separators As Panel() = {Panel5, Panel6, Panel7, Panel8, Panel9}
             For i As Integer = 0 To 4
                 separators(i).SetBounds(8 + i * 119, 0, 4, 40)
-                separators(i).BackgroundImage = Properties.Resources.GetCancelImage
+                separators(i).BackgroundImage = Properties.Resources.UserComplaintButtonSeperator
                 Panel2.Controls.Add(separators(i))
                 If i < 4 Then
                     buttons(i).SetBounds(12 + i * 119, 6, 115, 28)

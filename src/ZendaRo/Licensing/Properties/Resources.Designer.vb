@@ -34,35 +34,35 @@ Namespace ZendaRo.Licensing.Properties
             End Set
         End Property
         
-        Friend Shared ReadOnly Property GetLogoImage() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property UserComplaint() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = Manager.GetObject("UserComplaint", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property GetIconImage() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property UserComplaintButtonLeft() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = Manager.GetObject("UserComplaintButtonLeft", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property GetBannerImage() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property UserComplaintButtonMiddle() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = Manager.GetObject("UserComplaintButtonMiddle", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property GetBrowseImage() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property UserComplaintButtonRight() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = Manager.GetObject("UserComplaintButtonRight", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property GetCancelImage() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property UserComplaintButtonSeperator() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = Manager.GetObject("UserComplaintButtonSeperator", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
